@@ -1,6 +1,7 @@
 Module mdlMiscFunctions
     ''' <summary>
-    ''' Returns the last path segment; no backslash returns the whole path, "" returns Nothing.
+    ''' Returns the last path segment; no directory separator ("\" on Windows) returns the whole
+    ''' path, "" returns Nothing.
     ''' </summary>
     Public Function GetFolderNameFromPath(ByVal FolderPath As String) As String
         Dim ZaehlerPos As Integer = 0
@@ -9,14 +10,14 @@ Module mdlMiscFunctions
         Dim BackslashPos As String = Nothing
 
         If Not FolderPath = "" Then
-            If InStr(FolderPath, "\") = 0 Then
+            If InStr(FolderPath, System.IO.Path.DirectorySeparatorChar) = 0 Then
                 BackslashPos = FolderPath
             Else
                 ' Counting starts at 1 from the second-last character, so "C:\Daten\" gives
                 ' "Daten\".
                 ZaehlerPos = Len(FolderPath) - 1
                 Do While ZaehlerPos >= 1
-                    If Mid(FolderPath, ZaehlerPos, 1) <> "\" Then
+                    If Mid(FolderPath, ZaehlerPos, 1) <> System.IO.Path.DirectorySeparatorChar Then
                         ZaehlerBackslash = ZaehlerBackslash + 1
                     Else
                         Exit Do
