@@ -29,8 +29,8 @@ Public Class frmHaupt
         End Try
         If fbdHaupt.ShowDialog = Windows.Forms.DialogResult.OK Then
             StandardEinstellungen.Verzeichnis = fbdHaupt.SelectedPath
+            lsvDateien_SelectedIndexChanged(sender, e) 'Save File asking, before the new folder clears the list
             AnzeigeOrdner_frmHaupt()
-            lsvDateien_SelectedIndexChanged(sender, e)
         End If
         Me.Cursor = Cursors.Arrow
     End Sub
@@ -66,6 +66,9 @@ Public Class frmHaupt
     End Sub
 
     'TreeView & ListView
+    Private Sub trvVerz_BeforeSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewCancelEventArgs) Handles trvVerz.BeforeSelect
+        lsvDateien_SelectedIndexChanged(sender, e) 'Save File asking, while the old folder is still selected
+    End Sub
     Private Sub trvVerz_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles trvVerz.AfterSelect
         Anzeige_Dateien()
     End Sub
@@ -86,7 +89,7 @@ Public Class frmHaupt
                 End Select
                 If MsgBoxAns = MsgBoxResult.Yes Then 'Datei speichern
                     Try
-                        ' The list selection has already moved to the new file by now, so the old
+                        ' The list selection may already have moved to the new file, so the old
                         ' file's path comes from the tree node and the label, not from
                         ' SelectedItems.
                         VerzDat = RootVerzeichnis & trvVerz.SelectedNode.FullPath & "\" & lblDateiName.Text.Substring(0, Len(lblDateiName.Text) - 1)

@@ -64,7 +64,7 @@ Module mdlFileVarManagement
         Dim Text As String = ""
 
         Dim DateiStream As FileStream
-        Dim Reader As StreamReader
+        Dim Reader As StreamReader = Nothing
         Dim NewRow As DataRow
 
         Try
@@ -114,9 +114,10 @@ Module mdlFileVarManagement
                 ImportTable = Nothing
                 Exit Sub
             End If
-            Reader.Close()
         Catch ex As Exception
             ImportTable = Nothing
+        Finally
+            If Not Reader Is Nothing Then Reader.Close()
         End Try
     End Sub
 
@@ -128,7 +129,7 @@ Module mdlFileVarManagement
         Dim Text As String = ""
 
         Dim DateiStream As FileStream
-        Dim Writer As StreamWriter
+        Dim Writer As StreamWriter = Nothing
 
         Try
             ' The file is truncated before the Nothing check, so a Nothing table leaves an empty
@@ -162,10 +163,10 @@ Module mdlFileVarManagement
                     Next
                 End If
             End If
-
-            Writer.Close()
         Catch ex As Exception
             MessageBox.Show(ex.Message, MsgTitle)
+        Finally
+            If Not Writer Is Nothing Then Writer.Close()
         End Try
     End Sub
 End Module

@@ -47,6 +47,22 @@ Public Class JobTests
         AddHandler Application.Idle, Handler
     End Sub
 
+    ' Clicks the button captioned Knopf on the next dialog that shows one, such as a message box.
+    Private Shared Sub Klicke(Knopf As String)
+        Dim Handler As EventHandler = Nothing
+        Handler = Sub()
+                      For Each Dialog In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible).ToList()
+                          Dim Ziel = Dialog.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = Knopf)
+                          If Ziel IsNot Nothing Then
+                              RemoveHandler Application.Idle, Handler
+                              Ziel.PerformClick()
+                              Return
+                          End If
+                      Next
+                  End Sub
+        AddHandler Application.Idle, Handler
+    End Sub
+
     Private Class Programm
         Inherits TalneTra._0.My.MyApplication
         Public Function Hauptform() As Form
@@ -90,13 +106,17 @@ Public Class JobTests
         Assert.False(Haupt.btnSpeichern.Enabled)
     End Sub
 
+    Private Shared Sub Bearbeite(Haupt As frmHaupt, Ort As String)
+        Haupt.grdHaupt.CurrentCell = Haupt.grdHaupt(1, 1)
+        Haupt.grdHaupt.BeginEdit(True)
+        Haupt.grdHaupt.EditingControl.Text = Ort
+        Haupt.grdHaupt.EndEdit()
+    End Sub
+
     <Fact>
     Public Sub EditAndSave_MarksFileChangedAndWritesItBack()
         Dim Haupt = OeffneKunden()
-        Haupt.grdHaupt.CurrentCell = Haupt.grdHaupt(1, 1)
-        Haupt.grdHaupt.BeginEdit(True)
-        Haupt.grdHaupt.EditingControl.Text = "Berlin"
-        Haupt.grdHaupt.EndEdit()
+        Bearbeite(Haupt, "Berlin")
         TabelleDatei.Rows(0).Delete()
         Assert.True(Haupt.btnSpeichern.Enabled)
         Assert.Equal("kunden.csv*", Haupt.lblDateiName.Text)
@@ -104,6 +124,24 @@ Public Class JobTests
         Assert.Equal({"Name;Ort", "Schulz;Berlin"}, File.ReadAllLines(Path.Combine(Daten, "kunden.csv")))
         Assert.Equal("kunden.csv", Haupt.lblDateiName.Text)
         Assert.False(Haupt.btnSpeichern.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub FolderChange_OffersToSaveUnsavedEditsFirst()
+        Directory.CreateDirectory(Path.Combine(Daten, "sub"))
+        Dim Haupt = OeffneKunden()
+        Bearbeite(Haupt, "Berlin")
+        Klicke("Yes")
+        Haupt.trvVerz.SelectedNode = Haupt.trvVerz.Nodes(0).Nodes(0)
+        Assert.Equal("Schulz;Berlin", File.ReadAllLines(Path.Combine(Daten, "kunden.csv"))(2))
+
+        Haupt.trvVerz.SelectedNode = Haupt.trvVerz.Nodes(0)
+        Haupt.lsvDateien.Items(0).Selected = True
+        Bearbeite(Haupt, "Hamburg")
+        Klicke("OK")
+        Klicke("Yes")
+        Haupt.mnuNeuesVerz.PerformClick()
+        Assert.Equal("Schulz;Hamburg", File.ReadAllLines(Path.Combine(Daten, "kunden.csv"))(2))
     End Sub
 
     <Fact>

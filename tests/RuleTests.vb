@@ -18,6 +18,7 @@ Public Class RuleTests
         File.WriteAllText(Datei, Inhalt)
         Dim Tabelle As DataTable = Nothing
         Read_CSV(Tabelle, Datei)
+        File.WriteAllText(Datei, "") ' fails while Read_CSV still holds the file
         File.Delete(Datei)
         Return Tabelle
     End Function
