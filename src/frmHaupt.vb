@@ -67,7 +67,8 @@ Public Class frmHaupt
 
     'TreeView & ListView
     Private Sub trvVerz_BeforeSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewCancelEventArgs) Handles trvVerz.BeforeSelect
-        lsvDateien_SelectedIndexChanged(sender, e) 'Save File asking, while the old folder is still selected
+        ' Only with unsaved changes: otherwise the call would just read the open file again.
+        If btnSpeichern.Enabled Then lsvDateien_SelectedIndexChanged(sender, e) 'Save File asking, while the old folder is still selected
     End Sub
     Private Sub trvVerz_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles trvVerz.AfterSelect
         Anzeige_Dateien()
