@@ -25,7 +25,7 @@ Public Class frmHaupt
         Try
             fbdHaupt.SelectedPath = StandardEinstellungen.Verzeichnis
         Catch ex As Exception
-            fbdHaupt.SelectedPath = 5
+            fbdHaupt.SelectedPath = Environment.SpecialFolder.Personal
         End Try
         If fbdHaupt.ShowDialog = Windows.Forms.DialogResult.OK Then
             StandardEinstellungen.Verzeichnis = fbdHaupt.SelectedPath
