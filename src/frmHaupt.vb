@@ -118,7 +118,7 @@ Public Class frmHaupt
     End Sub
 
     'Main DataGridView
-    Private Sub btnOrdnerOeffnen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVerzOeffnen.Click
+    Private Sub btnVerzOeffnen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnVerzOeffnen.Click
         mnuNeuesVerz_Click(sender, e)
     End Sub
     Private Sub grdHaupt_CellBeginEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles grdHaupt.CellBeginEdit
