@@ -90,7 +90,6 @@ Module mdlFileVarManagement
                     ' also ends the data.
                     If Text = "" Then Exit Do
 
-                    Zeile = Nothing
                     Zeile = Split(Text, ";")
                     If UBound(Zeile) >= 0 Then
                         NewRow = ImportTable.NewRow
@@ -101,7 +100,7 @@ Module mdlFileVarManagement
                         ' A row with more fields than the header throws and voids the whole
                         ' import.
                         For Column = 0 To UBound(Zeile)
-                            NewRow.Item(Column) = Zeile(Column).ToString
+                            NewRow.Item(Column) = Zeile(Column)
                         Next
                         ImportTable.Rows.Add(NewRow)
                     End If
